@@ -187,7 +187,7 @@ Public Class frmBrowser
                     tmp = tmp & Mid(DXfilter(0), i, 1)
                 End If
                 i = i + 1
-            Loop Until i >= Len(DXfilter(0)) Or Mid(DXfilter(0), i, 1) > "9"
+            Loop Until i > Len(DXfilter(0)) Or Mid(DXfilter(0), i, 1) > "9"
             tmp = Trim(tmp)
             If Trim(CTY(country, 1)) = tmp Then
                 result = True

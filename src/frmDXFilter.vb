@@ -118,7 +118,7 @@ Public Class frmDXFilter
                     ' the next continent code sort above "9" and end the scan.
                     If Mid(frmBrowser.DXfilter(0), iPtr, 1) < "9" Then xxx = xxx & Mid(frmBrowser.DXfilter(0), iPtr, 1)
                     iPtr = iPtr + 1
-                Loop Until iPtr >= Len(frmBrowser.DXfilter(0)) Or Mid(frmBrowser.DXfilter(0), iPtr, 1) > "9"
+                Loop Until iPtr > Len(frmBrowser.DXfilter(0)) Or Mid(frmBrowser.DXfilter(0), iPtr, 1) > "9"
                 ' A continent code with no bands after it means every band, which is shown by
                 ' ticking the "All" column.
                 If Trim(xxx) = "" Then 'all bands are selected
