@@ -341,9 +341,9 @@ Module Misc
             End If
         Next
         writer = My.Computer.FileSystem.OpenTextFileWriter(Filterpath, False)
-        ' WriteLine adds one more CRLF, so the file ends with an empty line. ReadFilter reads that
+        ' One more CRLF ends the file with an empty line. ReadFilter reads that
         ' back as an empty entry, and the blank check above drops it on the next save.
-        writer.WriteLine(temp1)
+        writer.Write(temp1 & vbCrLf)
         writer.Close()
         Return Nothing
     End Function

@@ -408,7 +408,7 @@ ErrReadIni:
         j = 0
         Dim w As StreamWriter
         w = My.Computer.FileSystem.OpenTextFileWriter(IniPath, False)
-        w.WriteLine(tmpstr)
+        w.Write(tmpstr)
         w.Close()
 
         ' Returning here keeps a successful write from falling into the error message.

@@ -150,6 +150,9 @@ Public Class frmDXFliterCtryLst
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Dim i As Integer = 0
         Dim j As Integer = 1
+        ' Line 0 stays, and only the list's entries follow it, as ReadFilter would read them back.
+        ReDim Preserve frmBrowser.DXfilter(0)
+        ReDim Preserve frmBrowser.DXfilter(lstDXfilter.Items.Count + 2)
         Do
             ' Selecting each row lets Text read it. Empty rows are skipped, and entries are
             ' written from DXfilter(1).
@@ -160,6 +163,7 @@ Public Class frmDXFliterCtryLst
             End If
             i = i + 1
         Loop Until lstDXfilter.Items.Count = i
+        frmBrowser.CntDXfilter = j + 1
         frmBrowser.WriteDXFilter()
         Me.Close()
     End Sub

@@ -106,7 +106,7 @@ Public Class frmRepFilterCtry
         ' The file is opened in append mode, so only countries not already in the filter are
         ' added.
         fileWriter = My.Computer.FileSystem.OpenTextFileWriter(frmBrowser.RepFilterpath, True)
-        fileWriter.WriteLine(TextWrite)
+        fileWriter.Write(TextWrite & vbCrLf)
         fileWriter.Close()
         ' Reload so RepFilter and CntRepFilter include the countries just written.
         frmBrowser.CntRepFilter = ReadFilter(frmBrowser.RepFilterpath, frmBrowser.RepFilter)
