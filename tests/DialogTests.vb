@@ -97,7 +97,7 @@ Public Class DialogTests
                 Boxes(filter, "chkNA")(3).Checked = True
                 filter.btnSave.PerformClick()
                 Assert.Equal(" EU   14   21  NA   7 ", Lines("dxfilter.dat")(0))
-                Dim passes = Function(callsign As String, freq As String) browser.ChkDXFilter(Global.DXwatchdog.CTY.GetCountry(callsign, browser.CTY), Misc.GetMHz(freq, browser.Band, browser.cntBand))
+                Dim passes = Function(callsign As String, freq As String) PassesDXFilter(browser, callsign, freq)
                 Assert.True(passes("W1ABC", "7025.0"))
                 Assert.False(passes("JA1ABC", "7025.0"))
 
@@ -162,7 +162,7 @@ Public Class DialogTests
 
                 list.btnSave.PerformClick()
                 Assert.Equal({"EU   14   21  AS", "ZL", "", ""}, Lines("dxfilter.dat"))
-                Dim passes = Function(callsign As String, freq As String) browser.ChkDXFilter(Global.DXwatchdog.CTY.GetCountry(callsign, browser.CTY), Misc.GetMHz(freq, browser.Band, browser.cntBand))
+                Dim passes = Function(callsign As String, freq As String) PassesDXFilter(browser, callsign, freq)
                 Assert.True(passes("ZL1ABC", "7025.0"))
                 Assert.False(passes("PY2ABC", "14025.0"))
                 Assert.False(passes("VK2ABC", "14025.0"))

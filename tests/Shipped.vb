@@ -40,6 +40,11 @@ Module Shipped
         File.WriteAllText(ini, File.ReadAllText(ini).Replace("http://127.0.0.1:8000/spots.html", New Uri(Path.Combine(folder, "spots.html")).AbsoluteUri))
     End Sub
 
+    ' Whether the DX filter in force reports a spot of this call on this frequency.
+    Public Function PassesDXFilter(ByVal browser As Global.DXwatchdog.frmBrowser, ByVal callsign As String, ByVal freq As String) As Boolean
+        Return browser.ChkDXFilter(Global.DXwatchdog.CTY.GetCountry(callsign, browser.CTY), Misc.GetMHz(freq, browser.Band, browser.cntBand))
+    End Function
+
     ' The list window's lines, newest first, each as "frequency call reporter".
     Public Function ListLines() As String()
         Return Forms.frmDXlist.DispText.Text.Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries).

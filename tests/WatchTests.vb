@@ -95,7 +95,7 @@ Public Class WatchTests
                 Dim browser = Forms.frmBrowser
                 browser.DXfilter = {"AS  EU   14   21", "VK", "PY 14 28", ""}
                 browser.CntDXfilter = 4
-                Dim passes = Function(callsign As String, freq As String) browser.ChkDXFilter(Global.DXwatchdog.CTY.GetCountry(callsign, browser.CTY), Misc.GetMHz(freq, browser.Band, browser.cntBand))
+                Dim passes = Function(callsign As String, freq As String) PassesDXFilter(browser, callsign, freq)
                 Assert.True(passes("JA1ABC", "3505.0"))
                 Assert.True(passes("DL1ABC", "14025.0"))
                 Assert.True(passes("DL1ABC", "21025.0"))

@@ -1,6 +1,3 @@
-Option Strict On
-Option Explicit On
-
 Namespace My
 
     'The part of MyApplication that the compiler does not supply: the startup form.
