@@ -14,7 +14,7 @@ Module Shipped
         Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(folder)
         For Each name As String In {"dxwatchdog.ini", "band.dat", "cty.dat", "dxfilter.dat", "repfilter.dat", "spots.html"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), Path.Combine(folder, name))
+            File.Copy(ShippedFile(name), Path.Combine(folder, name))
         Next
         Dim worker As New Threading.Thread(
             Sub()
@@ -33,6 +33,11 @@ Module Shipped
         worker.Join()
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
+
+    ' A settings file as the build ships it, beside the tests.
+    Public Function ShippedFile(ByVal name As String) As String
+        Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name)
+    End Function
 
     ' Points the active cluster at the folder's copy of the cluster page.
     Public Sub PointAtPage(ByVal folder As String)

@@ -48,10 +48,6 @@ Public Class WatchTests
             End Sub)
     End Sub
 
-    Private Function ShippedFile(ByVal name As String) As String
-        Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name)
-    End Function
-
     <Fact>
     Public Sub CountryLookupTakesExactCallsThenTheLongestPrefix()
         Dim table(400, 4) As String
