@@ -106,10 +106,10 @@ ErrorHandler:
         Do
             alpha1 = Left(callsign, 1)
             ' Strips leading characters outside printable ASCII 33 to 126.
-            If Asc(alpha1) < 33 Or Asc(alpha1) > 126 Then
+            If alpha1 <> "" AndAlso (Asc(alpha1) < 33 Or Asc(alpha1) > 126) Then
                 callsign = Right(callsign, Len(callsign) - 1)
             End If
-        Loop While Not (Asc(alpha1) >= 33 And Asc(alpha1) <= 126)
+        Loop While callsign <> "" AndAlso Not (Asc(alpha1) >= 33 And Asc(alpha1) <= 126)
 
         If callsign = "" Then
             Exit Function
@@ -117,8 +117,8 @@ ErrorHandler:
 
         '' check if the full call sign is specified in the table
         Do
-            ' A substring search of the "=CALL," entries, starting at row 0.
-            If InStr(cty(ctyptr, 4), callsign) > 0 Then GetCountry = ctyptr
+            ' Looks for the whole call among the "=CALL," entries, starting at row 0.
+            If InStr(cty(ctyptr, 4), "=" & callsign & ",") > 0 Then GetCountry = ctyptr
             ctyptr = ctyptr + 1
         Loop Until ctyptr = 400 Or GetCountry > 0
 
@@ -126,15 +126,15 @@ ErrorHandler:
         If GetCountry = 0 Then
             callsign = GetPx(callsign)
             ' Shortens the prefix one character at a time. For example, DL1ABC is tried as DL1ABC,
-            ' DL1AB and so on down to D.
-            Do
+            ' DL1AB and so on down to D. An empty prefix, as from DL1ABC/, is not looked up.
+            Do Until GetCountry > 0 Or Len(callsign) = 0
                 ctyptr = 1
                 Do
                     If InStr(cty(ctyptr, 3), "," & callsign & ",") > 0 Then GetCountry = ctyptr
                     ctyptr = ctyptr + 1
                 Loop Until ctyptr = 400 Or GetCountry > 0 Or Len(callsign) = 0
                 callsign = Left(callsign, Len(callsign) - 1)
-            Loop Until GetCountry > 0 Or Len(callsign) = 0
+            Loop
         End If
 
         ' 0 means no row matched.

@@ -51,11 +51,11 @@ Module Misc
         CutAllTags = ""
 
         If InStr(bulk, "<") > 0 Then
-            If InStr(bulk, ">") > 0 Then
+            If InStr(InStr(bulk, "<"), bulk, ">") > 0 Then
 
                 Do
-                    bulk = Left(bulk, (InStr(bulk, "<") - 1)) + Right(bulk, Len(bulk) - InStr(bulk, ">"))
-                Loop Until InStr(bulk, ">") = 0 Or InStr(bulk, "<") = 0
+                    bulk = Left(bulk, (InStr(bulk, "<") - 1)) + Right(bulk, Len(bulk) - InStr(InStr(bulk, "<"), bulk, ">"))
+                Loop Until InStr(bulk, "<") = 0 OrElse InStr(InStr(bulk, "<"), bulk, ">") = 0
                 CutAllTags = bulk
             End If
         End If
@@ -76,7 +76,8 @@ Module Misc
                     bulk = Left(bulk, (InStr(bulk2, tag1) - 1)) + Right(bulk, Len(bulk2) - InStr(InStr(bulk2, tag1), bulk2, tag2) - Len(tag2) + 1)
                     bulk2 = LCase(bulk) 'converted to lower case
                 Else
-                    bulk2 = LCase(bulk)
+                    ' tag1 is left without a tag2 after it, so nothing more can be cut.
+                    Exit Do
                 End If
             End If
         Loop Until InStr(bulk2, tag1) = 0
@@ -207,7 +208,7 @@ Module Misc
             ' Each letter r, s, f, m, d, t or e in SpeechFormat speaks its field, in that order.
             ' "%" and any other character is passed over. Nothing is spoken unless the frequency
             ' field passes ChkFreq.
-            Do
+            Do While Len(SpeechFormat) > 0
                 If Left(SpeechFormat, 1) <> "%" Then
                     temp4 = Left(SpeechFormat, 1)
                     If temp4 = "r" Then
@@ -227,7 +228,7 @@ Module Misc
                     End If
                 End If
                 SpeechFormat = Right(SpeechFormat, Len(SpeechFormat) - 1)
-            Loop Until Len(SpeechFormat) <= 0
+            Loop
         End If
         SpeechSpot = 0
         ' Lets the form handle the messages that queued while the spot was spoken.
@@ -241,13 +242,13 @@ Module Misc
     Function FormCallsign(ByVal callsign As String) As String
         callsign = Trim(callsign)
         FormCallsign = ""
-        Do
+        Do While Len(callsign) > 0
             FormCallsign = FormCallsign + Left(callsign, 1)
             If Left(callsign, 1) = "P" Then FormCallsign = FormCallsign + "ee"
             If Left(callsign, 1) = "Z" Then FormCallsign = FormCallsign + "ed"
             FormCallsign = FormCallsign + " "
             callsign = Right(callsign, Len(callsign) - 1)
-        Loop Until Len(callsign) = 0
+        Loop
     End Function
 
     ''' <summary>
@@ -261,6 +262,7 @@ Module Misc
 
     Function ChkFreq(ByVal freq As String) As Boolean
         Dim temp4 As String
+        If Len(freq) = 0 Then Return False
         ChkFreq = True
         Do
             temp4 = Left(freq, 1)

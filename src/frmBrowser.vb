@@ -45,6 +45,8 @@ Public Class frmBrowser
         Dim i As Integer
         ' この呼び出しの後で初期化コードを追加します。
         i = ReadIni(inipath)
+        ' Without its settings the program cannot run, so it ends after ReadIni's message.
+        If i <> 0 Then End
         Timer.Interval = RefleshRate
         Timer.Enabled = True
         DXwatchdog.CTY.ReadCTYdat(CTYpath, CTY)
@@ -135,7 +137,7 @@ Public Class frmBrowser
         Next i
         CntOldSpotBuffer = CntSpotBuffer
         ReDim tmpspot(NoField)
-        For i = 0 To CntValidSpot
+        For i = 0 To CntValidSpot - 1
 
             For j = 0 To NoField
                 tmpspot(j) = SpotInfo(i, j)
@@ -162,7 +164,7 @@ Public Class frmBrowser
     End Function
 
     ''' <summary>
-    ''' DXfilter(0) holds country entries, and rows 1 to CntDXfilter-1 hold continent entries. An
+    ''' DXfilter(0) holds continent entries, and rows 1 to CntDXfilter-1 hold prefix entries. An
     ''' entry written as a bare name accepts every band. Otherwise, freq must appear in the text
     ''' that follows the name.
     ''' </summary>
@@ -181,9 +183,9 @@ Public Class frmBrowser
             tmp = CTY(country, 1)
             i = InStr(DXfilter(0), CTY(country, 1)) + 2
             Do
-                ' Characters below "9" are collected, and the first character above "9" ends the
-                ' list. "9" itself is neither collected nor a stop.
-                If Mid(DXfilter(0), i, 1) < "9" Then
+                ' Characters up to "9" are collected, and the first character above "9" ends the
+                ' list.
+                If Mid(DXfilter(0), i, 1) <= "9" Then
                     tmp = tmp & Mid(DXfilter(0), i, 1)
                 End If
                 i = i + 1
@@ -200,9 +202,8 @@ Public Class frmBrowser
         If result = False Then
             ' get country continent 2>"
             i = 1
-            ' The loop starts at row 1 and runs at least once, stopping at the first match or at
-            ' CntDXfilter.
-            Do
+            ' The loop runs from row 1, stopping at the first match or at CntDXfilter.
+            Do While (result = False) And i < CntDXfilter
                 If InStr(DXfilter(i), CTY(country, 2)) > 0 Then
                     If Trim(CTY(country, 2)) = Trim(DXfilter(i)) Then
                         result = True
@@ -213,7 +214,7 @@ Public Class frmBrowser
                     End If
                 End If
                 i = i + 1
-            Loop While (result = False) And Not (i = CntDXfilter)
+            Loop
         End If
         Return result
     End Function
@@ -236,12 +237,12 @@ Public Class frmBrowser
         If result = False Then
             ' get country continent 2>"
             i = 1
-            Do
+            Do While (result = False) And i < CntRepFilter
                 If InStr(RepFilter(i), CTY(country, 2)) > 0 Then
                     result = True
                 End If
                 i = i + 1
-            Loop While (result = False) And Not (i = CntRepFilter)
+            Loop
         End If
         Return result
     End Function
@@ -361,10 +362,9 @@ Public Class frmBrowser
         ReadIni = 0
         Exit Function
 ErrReadIni:
-        ' After the message, execution goes on at the statement following the one that raised the
-        ' error.
+        ' After the message, the reading stops and -1 tells the caller that it failed.
         MsgBox("Error occured on reading ini file: " & IniPath & " " & Err.Description)
-        Resume Next
+        Return -1
     End Function
 
     Public Function WriteIni(ByVal IniPath As String) As Integer
@@ -404,7 +404,7 @@ ErrReadIni:
                 ClusterInfo(i, 4) & vbTab & ClusterInfo(i, 5) & vbCrLf
             End If
             i = i + 1
-        Loop While Not ClusterInfo(i, 0) = ""
+        Loop While i <= UBound(ClusterInfo) AndAlso Not ClusterInfo(i, 0) = ""
         j = 0
         Dim w As StreamWriter
         w = My.Computer.FileSystem.OpenTextFileWriter(IniPath, False)

@@ -8,6 +8,10 @@ Public Class WatchTests
         RunInFolder(
             Sub(folder)
                 PointAtPage(folder)
+                ' A line too short for a frequency, a ">" in a comment and a tag around a call.
+                Dim page As String = Path.Combine(folder, "spots.html")
+                File.WriteAllText(page, File.ReadAllText(page).Replace("Time" & vbCrLf, "Time" & vbCrLf & "DX de" & vbCrLf).
+                                  Replace("CQ DX", "CQ > EU").Replace("DL2XYZ", "<b>DL2XYZ</b>"))
                 Dim browser = Forms.frmBrowser
                 Assert.Equal(Reported, ListLines())
             End Sub)
@@ -24,11 +28,15 @@ Public Class WatchTests
                     PointAtPage(folder)
                     Dim browser = Forms.frmBrowser
                 End Sub)
+            ' An empty format speaks nothing, and an empty call is spoken as nothing.
+            Misc.SpeechSpot("", 0, 1, 2, 3, 4, 5, 6, "W1AW", "", "14025.0", "", "", "", "")
+            Misc.SpeechSpot("%s%f", 0, 1, 2, 3, 4, 5, 6, "W1AW", "", "14025.0", "", "", "", "")
         Finally
             Console.SetOut(console0)
         End Try
         Assert.Equal({"Speak: J A 1 X Y Zed ", "Speak: 14 0 2 5 .0", "Speak: D L 2 X Y Zed ", "Speak: 14 0 2 5 .0",
-                      "Speak: D L 1 X Y Zed ", "Speak: 21 0 2 5 .0", "Speak: V K 2 X Y Zed ", "Speak: 28 5 0 0 .0"},
+                      "Speak: D L 1 X Y Zed ", "Speak: 21 0 2 5 .0", "Speak: V K 2 X Y Zed ", "Speak: 28 5 0 0 .0",
+                      "Speak: ", "Speak: 14 0 2 5 .0"},
                      spoken.ToString().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries))
     End Sub
 
@@ -57,6 +65,8 @@ Public Class WatchTests
         Assert.Equal("Canary Islands", country("EA8ABC"))
         Assert.Equal("Spain", country("EA1ABC"))
         Assert.Equal("United States", country("KL7ABC"))
+        Assert.Equal("Alaska", country("KL7AB"))
+        Assert.Equal(0, Global.DXwatchdog.CTY.GetCountry("", table))
         Assert.Equal("Alaska", country("KL7XYZ"))
         Assert.Equal("Hawaii", country("KH6ABC"))
         Assert.Equal("France", country("F/DL1ABC"))
@@ -100,6 +110,10 @@ Public Class WatchTests
                 Assert.True(passes("PY2ABC", "28500.0"))
                 Assert.False(passes("PY2ABC", "21025.0"))
                 Assert.False(passes("LU1ABC", "14025.0"))
+                ' A filter file of line 0 alone, as ReadFilter reads it.
+                browser.DXfilter = {" EU ", Nothing, Nothing}
+                browser.CntDXfilter = 1
+                Assert.False(passes("JA1ABC", "14025.0"))
             End Sub)
     End Sub
 
@@ -114,6 +128,9 @@ Public Class WatchTests
                 Assert.True(passes("JA1ABC"))
                 Assert.False(passes("VU2ABC"))
                 Assert.False(passes("ZL1ABC"))
+                browser.RepFilter = {"EU ", Nothing, Nothing}
+                browser.CntRepFilter = 1
+                Assert.False(passes("JA1ABC"))
             End Sub)
     End Sub
 
