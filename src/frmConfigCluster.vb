@@ -31,7 +31,7 @@ Public Class frmConfigCluster
                 frmConfigGeneral.cboDXcluster.SelectedIndex = i
             End If
             i += 1
-        Loop Until frmBrowser.ClusterInfo(i, 1) = ""
+        Loop Until i > UBound(frmBrowser.ClusterInfo) OrElse frmBrowser.ClusterInfo(i, 1) = ""
         Me.Close()
     End Sub
 End Class

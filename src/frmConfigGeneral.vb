@@ -39,12 +39,16 @@ Public Class frmConfigGeneral
             End If
             cnt = cnt + 1
 
-        Loop Until (frmBrowser.ClusterInfo(cnt, 1) = "")
+        Loop Until cnt > UBound(frmBrowser.ClusterInfo) OrElse frmBrowser.ClusterInfo(cnt, 1) = ""
 
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         'Ignore all changes and close general configulation window
+        ' A row that Add New Cluster took but that was never named is given back.
+        For cnt As Integer = 0 To UBound(frmBrowser.ClusterInfo)
+            If frmBrowser.ClusterInfo(cnt, 1) = "" Then frmBrowser.ClusterInfo(cnt, 0) = ""
+        Next
         Me.Close()
     End Sub
 
@@ -91,9 +95,10 @@ Public Class frmConfigGeneral
         Do
             frmBrowser.ClusterInfo(cnt, 0) = "I"
             cnt = cnt + 1
-        Loop Until frmBrowser.ClusterInfo(cnt, 0) = ""
+        Loop Until cnt > UBound(frmBrowser.ClusterInfo) OrElse frmBrowser.ClusterInfo(cnt, 0) = ""
 
-        frmBrowser.ClusterInfo(cboDXcluster.SelectedIndex, 0) = "A"
+        ' With no cluster selected, every one stays inactive.
+        If cboDXcluster.SelectedIndex >= 0 Then frmBrowser.ClusterInfo(cboDXcluster.SelectedIndex, 0) = "A"
 
         cnt = frmBrowser.WriteIni("dxwatchdog.ini")
 

@@ -114,9 +114,9 @@ Public Class frmDXFilter
                 ' the character after it.
                 iPtr = InStr(frmBrowser.DXfilter(0), frmBrowser.Continent(index)) + 2
                 Do
-                    ' Band numbers and spaces sort below "9", so they are collected. Letters of
+                    ' Band numbers and spaces sort up to "9", so they are collected. Letters of
                     ' the next continent code sort above "9" and end the scan.
-                    If Mid(frmBrowser.DXfilter(0), iPtr, 1) < "9" Then xxx = xxx & Mid(frmBrowser.DXfilter(0), iPtr, 1)
+                    If Mid(frmBrowser.DXfilter(0), iPtr, 1) <= "9" Then xxx = xxx & Mid(frmBrowser.DXfilter(0), iPtr, 1)
                     iPtr = iPtr + 1
                 Loop Until iPtr > Len(frmBrowser.DXfilter(0)) Or Mid(frmBrowser.DXfilter(0), iPtr, 1) > "9"
                 ' A continent code with no bands after it means every band, which is shown by

@@ -78,9 +78,11 @@ Public Class frmDXFliterCtryLst
     Private Sub btnAddFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddFilter.Click
 
         ' Drops the empty placeholder row that DXFilterRefresh leaves when there are no filters.
-        lstDXfilter.SetSelected(0, True)
+        If lstDXfilter.Items.Count > 0 Then
+            lstDXfilter.SetSelected(0, True)
 
-        If lstDXfilter.Text = "" Then lstDXfilter.Items.RemoveAt(0)
+            If lstDXfilter.Text = "" Then lstDXfilter.Items.RemoveAt(0)
+        End If
 
         ' With "All" checked, the entry is the prefix alone and any other checked bands are
         ' ignored.
@@ -119,7 +121,7 @@ Public Class frmDXFliterCtryLst
     End Sub
 
     Private Sub btnSelect_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
-        CtryEdit.Text = lstCandidates.Items(lstCandidates.SelectedIndex)
+        If lstCandidates.SelectedIndex >= 0 Then CtryEdit.Text = lstCandidates.Items(lstCandidates.SelectedIndex)
 
     End Sub
 
@@ -129,9 +131,9 @@ Public Class frmDXFliterCtryLst
 
     Private Sub btnModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModify.Click
         tmp = lstDXfilter.Text
-        ' Keeps the text up to and including the first space, so "JA 20m 40m" becomes "JA ".
+        ' Keeps the text before the first space, so "JA 20m 40m" becomes "JA".
         If InStr(tmp, " ") > 0 Then
-            CtryEdit.Text = Microsoft.VisualBasic.Left(tmp, InStr(tmp, " "))
+            CtryEdit.Text = Microsoft.VisualBasic.Left(tmp, InStr(tmp, " ") - 1)
         Else
             CtryEdit.Text = tmp
         End If
@@ -153,7 +155,7 @@ Public Class frmDXFliterCtryLst
         ' Line 0 stays, and only the list's entries follow it, as ReadFilter would read them back.
         ReDim Preserve frmBrowser.DXfilter(0)
         ReDim Preserve frmBrowser.DXfilter(lstDXfilter.Items.Count + 2)
-        Do
+        Do Until lstDXfilter.Items.Count = i
             ' Selecting each row lets Text read it. Empty rows are skipped, and entries are
             ' written from DXfilter(1).
             lstDXfilter.SetSelected(i, True)
@@ -162,7 +164,9 @@ Public Class frmDXFliterCtryLst
                 j = j + 1
             End If
             i = i + 1
-        Loop Until lstDXfilter.Items.Count = i
+        Loop
+        ' The file's last, empty line, as ReadFilter reads it back; DXFilterRefresh stops there.
+        frmBrowser.DXfilter(j) = ""
         frmBrowser.CntDXfilter = j + 1
         frmBrowser.WriteDXFilter()
         Me.Close()

@@ -61,7 +61,7 @@ Public Class frmRepFilterCtry
         Next
 
         For I = 0 To frmBrowser.CntRepFilter
-            For J = 0 To count
+            For J = 0 To count - 1
                 If chkCtry(J).Text = Trim(frmBrowser.RepFilter(I)) Then
                     chkCtry(J).Checked = True
                 End If
@@ -106,7 +106,7 @@ Public Class frmRepFilterCtry
         ' The file is opened in append mode, so only countries not already in the filter are
         ' added.
         fileWriter = My.Computer.FileSystem.OpenTextFileWriter(frmBrowser.RepFilterpath, True)
-        fileWriter.Write(TextWrite & vbCrLf)
+        fileWriter.Write(TextWrite)
         fileWriter.Close()
         ' Reload so RepFilter and CntRepFilter include the countries just written.
         frmBrowser.CntRepFilter = ReadFilter(frmBrowser.RepFilterpath, frmBrowser.RepFilter)

@@ -45,6 +45,18 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub GeneralOKWithNoActiveClusterStillWritesTheIni()
+        RunInFolder(
+            Sub(folder)
+                IO.File.WriteAllText("dxwatchdog.ini", IO.File.ReadAllText("dxwatchdog.ini").Replace("Local cluster", "_Local cluster"))
+                Forms.frmBrowser.GeneralToolStripMenuItem.PerformClick()
+                Forms.frmConfigGeneral.txtRefreshRate.Text = "30"
+                Forms.frmConfigGeneral.btnSave.PerformClick()
+                Assert.Equal({"30", "_Local cluster"}, {Lines("dxwatchdog.ini")(3), Lines("dxwatchdog.ini")(8).Split(vbTab(0))(0)})
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AddedClusterIsListedAfterARestartAndAddNewClusterStillWorks()
         RunInFolder(
             Sub(folder)
@@ -87,6 +99,8 @@ Public Class DialogTests
     Public Sub DXFilterOKWritesLineZeroThatIsInForceAndTickedAgain()
         RunInFolder(
             Sub(folder)
+                ' A band with the digit 9 in it.
+                IO.File.WriteAllText("band.dat", IO.File.ReadAllText("band.dat").Replace("1.8", "1.9"))
                 Dim browser = Forms.frmBrowser
                 browser.Show()
                 browser.FilterDXToolStripMenuItem.PerformClick()
@@ -94,17 +108,19 @@ Public Class DialogTests
                 Assert.True(Boxes(filter, "chkAS")(0).Checked)
                 Assert.True(Boxes(filter, "chkEU")(7).Checked)
                 Boxes(filter, "chkAS")(0).Checked = False
+                Boxes(filter, "chkEU")(1).Checked = True
                 Boxes(filter, "chkNA")(3).Checked = True
                 filter.btnSave.PerformClick()
-                Assert.Equal(" EU   14   21  NA   7 ", Lines("dxfilter.dat")(0))
+                Assert.Equal(" EU   1.9   14   21  NA   7 ", Lines("dxfilter.dat")(0))
                 Dim passes = Function(callsign As String, freq As String) PassesDXFilter(browser, callsign, freq)
                 Assert.True(passes("W1ABC", "7025.0"))
                 Assert.False(passes("JA1ABC", "7025.0"))
+                Assert.True(passes("DL1ABC", "1850.0"))
 
                 browser = Restart()
                 browser.FilterDXToolStripMenuItem.PerformClick()
                 filter = Forms.frmDXFilter
-                Assert.Equal({False, False, False, False, False, True, False, True, False, False}, Boxes(filter, "chkEU").Select(Function(box) box.Checked))
+                Assert.Equal({False, True, False, False, False, True, False, True, False, False}, Boxes(filter, "chkEU").Select(Function(box) box.Checked))
                 Assert.True(Boxes(filter, "chkNA")(3).Checked)
                 Assert.False(Boxes(filter, "chkAS")(0).Checked)
             End Sub)
@@ -125,6 +141,8 @@ Public Class DialogTests
                 list.CtrySrch.Text = ""
                 list.btnSearch.PerformClick()
                 Assert.Empty(list.lstCandidates.Items)
+                list.btnSelect.PerformClick()
+                Assert.Equal("", list.CtryEdit.Text)
                 list.CtrySrch.Text = "germany"
                 list.btnSearch.PerformClick()
                 Assert.Equal({"DL"}, list.lstCandidates.Items.Cast(Of String))
@@ -149,12 +167,12 @@ Public Class DialogTests
 
                 list.lstDXfilter.SelectedIndex = 1
                 list.btnModify.PerformClick()
-                Assert.Equal("PY ", list.CtryEdit.Text)
+                Assert.Equal("PY", list.CtryEdit.Text)
                 Assert.False(bands(9).Checked)
                 bands(9).Checked = True
                 list.btnAddFilter.PerformClick()
-                Assert.Equal({"VK", "ZL", "DL 14 21", "PY  28"}, list.lstDXfilter.Items.Cast(Of String))
-                For Each gone As String In {"VK", "DL 14 21", "PY  28"}
+                Assert.Equal({"VK", "ZL", "DL 14 21", "PY 28"}, list.lstDXfilter.Items.Cast(Of String))
+                For Each gone As String In {"VK", "DL 14 21", "PY 28"}
                     list.lstDXfilter.SelectedItem = gone
                     list.btnDelete.PerformClick()
                 Next
@@ -166,6 +184,22 @@ Public Class DialogTests
                 Assert.True(passes("ZL1ABC", "7025.0"))
                 Assert.False(passes("PY2ABC", "14025.0"))
                 Assert.False(passes("VK2ABC", "14025.0"))
+
+                ' Add and Save on an emptied list, and the list opens again.
+                Forms.frmDXFilter.btnCtryLst.PerformClick()
+                list = Forms.frmDXFliterCtryLst
+                list.lstDXfilter.SelectedItem = "ZL"
+                list.btnDelete.PerformClick()
+                list.CtryEdit.Text = "VK"
+                Boxes(list, "chkBand")(0).Checked = True
+                list.btnAddFilter.PerformClick()
+                Assert.Equal({"VK"}, list.lstDXfilter.Items.Cast(Of String))
+                list.lstDXfilter.SelectedItem = "VK"
+                list.btnDelete.PerformClick()
+                list.btnSave.PerformClick()
+                Assert.Equal({"EU   14   21  AS", "", ""}, Lines("dxfilter.dat"))
+                Forms.frmDXFilter.btnCtryLst.PerformClick()
+                Assert.Equal({""}, Forms.frmDXFliterCtryLst.lstDXfilter.Items.Cast(Of String))
             End Sub)
     End Sub
 
@@ -200,7 +234,7 @@ Public Class DialogTests
                 Assert.Equal({True, False, False, False}, shown.Select(Function(box) box.Checked))
                 shown(2).Checked = True
                 countries.btnSave.PerformClick()
-                Assert.Equal({"EU NA ", "JA", "", "VU", "", ""}, Lines("repfilter.dat"))
+                Assert.Equal({"EU NA ", "JA", "", "VU", ""}, Lines("repfilter.dat"))
                 Assert.True(browser.ChkRepFilter(Global.DXwatchdog.CTY.GetCountry("VU2ABC", browser.CTY)))
             End Sub)
     End Sub
