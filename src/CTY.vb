@@ -10,11 +10,9 @@ Module CTY
         ' shows a message and then resumes at the next line.
         On Error GoTo ErrorHandler
         Dim ctydat As String
-        Dim tempx As String
-        Dim tempy As String
-        Dim temp As String
+        Dim line As String
+        Dim entry As String
         Dim ptr As Integer
-        Dim counter As Integer
         Dim fileIN As StreamReader = New StreamReader(ctypath)
 
         ctydat = fileIN.ReadToEnd
@@ -24,54 +22,53 @@ Module CTY
         ' lines that come before the first header.
         ptr = 0
         While InStr(ctydat, vbCrLf) > 0
-            tempx = Trim(Left(ctydat, InStr(ctydat, vbCrLf)))
+            line = Trim(Left(ctydat, InStr(ctydat, vbCrLf)))
             ' Drops the line just read plus its CR and LF.
             ctydat = Trim(Right(ctydat, Len(ctydat) - InStr(ctydat, vbCrLf) - 1))
-            If Right(tempx, 1) = vbCr Then tempx = Left(tempx, Len(tempx) - 1)
+            If Right(line, 1) = vbCr Then line = Left(line, Len(line) - 1)
             ' A line ending in ":" is a header of colon-separated fields. Column 0 takes field 1,
             ' column 1 takes field 4, and column 2 takes field 8 without any leading "*".
-            If Right(tempx, 1) = ":" Then
+            If Right(line, 1) = ":" Then
                 ptr = ptr + 1
-                cty(ptr, 0) = Trim(CutColon(tempx))
+                cty(ptr, 0) = Trim(CutColon(line))
                 ' Strips the trailing colon that CutColon keeps.
                 cty(ptr, 0) = Left(cty(ptr, 0), Len(cty(ptr, 0)) - 1)
-                temp = CutColon(tempx)
-                temp = CutColon(tempx)
-                cty(ptr, 1) = Trim(CutColon(tempx))
+                CutColon(line)
+                CutColon(line)
+                cty(ptr, 1) = Trim(CutColon(line))
                 cty(ptr, 1) = Left(cty(ptr, 1), Len(cty(ptr, 1)) - 1)
-                temp = CutColon(tempx)
-                temp = CutColon(tempx)
-                temp = CutColon(tempx)
-                cty(ptr, 2) = Trim(CutColon(tempx))
+                CutColon(line)
+                CutColon(line)
+                CutColon(line)
+                cty(ptr, 2) = Trim(CutColon(line))
                 cty(ptr, 2) = Left(cty(ptr, 2), Len(cty(ptr, 2)) - 1)
                 If Left(cty(ptr, 2), 1) = "*" Then
                     cty(ptr, 2) = Right(cty(ptr, 2), Len(cty(ptr, 2)) - 1)
                 End If
             Else
-                tempx = Trim(tempx)
-                If Right(tempx, 1) = ";" Then tempx = Left(tempx, Len(tempx) - 1)
-Cty_loop1:      If InStr(tempx, ",") > 0 Then
-                    tempy = Left(tempx, InStr(tempx, ",") - 1)
-                    tempx = Right(tempx, Len(tempx) - InStr(tempx, ","))
+                line = Trim(line)
+                If Right(line, 1) = ";" Then line = Left(line, Len(line) - 1)
+Cty_loop1:      If InStr(line, ",") > 0 Then
+                    entry = Left(line, InStr(line, ",") - 1)
+                    line = Right(line, Len(line) - InStr(line, ","))
                 Else
-                    tempy = tempx
-                    tempx = ""
+                    entry = line
+                    line = ""
                 End If
 
-                If Left(tempy, 1) = "=" Then
+                If Left(entry, 1) = "=" Then
                     ' Exact call signs are stored as "=CALL," entries.
-                    cty(ptr, 4) = cty(ptr, 4) & tempy & ","
+                    cty(ptr, 4) = cty(ptr, 4) & entry & ","
                 Else
                     ' Wraps each prefix in commas so that GetPx results can be matched whole.
                     ' After A then B the column holds ",,A,B,".
-                    cty(ptr, 3) = "," & cty(ptr, 3) & tempy & ","
+                    cty(ptr, 3) = "," & cty(ptr, 3) & entry & ","
                 End If
-                If Len(tempx) Then GoTo Cty_loop1
+                If Len(line) Then GoTo Cty_loop1
             End If
         End While
         ' Always returns 0; the table is filled through the cty argument.
-        counter = 0
-        Return counter
+        Return 0
         Exit Function
 ErrorHandler:
         MsgBox("Error occur on reading CTY file:" & ctypath & " " & Err.Description)
@@ -84,14 +81,14 @@ ErrorHandler:
     Public Function CutColon(ByRef temp As String) As String
         ' Returns the leading field with its colon and removes it from temp. With no colon it
         ' returns "" and leaves temp unchanged.
-        Dim result1 As String
+        Dim field As String
 
-        result1 = ""
+        field = ""
         If InStr(temp, ":") > 0 Then
-            result1 = Left(temp, InStr(temp, ":"))
+            field = Left(temp, InStr(temp, ":"))
             temp = Right(temp, Len(temp) - InStr(temp, ":"))
         End If
-        Return result1
+        Return field
     End Function
 
     ''=========================================================
@@ -99,17 +96,17 @@ ErrorHandler:
     ''=========================================================
     Public Function GetCountry(ByVal callsign As String, ByRef cty(,) As String) As Integer
         Dim ctyptr As Integer
-        Dim alpha1 As String
+        Dim firstChar As String
         GetCountry = 0
         callsign = Trim(callsign)
 
         Do
-            alpha1 = Left(callsign, 1)
+            firstChar = Left(callsign, 1)
             ' Strips leading characters outside printable ASCII 33 to 126.
-            If alpha1 <> "" AndAlso (Asc(alpha1) < 33 Or Asc(alpha1) > 126) Then
+            If firstChar <> "" AndAlso (Asc(firstChar) < 33 Or Asc(firstChar) > 126) Then
                 callsign = Right(callsign, Len(callsign) - 1)
             End If
-        Loop While callsign <> "" AndAlso Not (Asc(alpha1) >= 33 And Asc(alpha1) <= 126)
+        Loop While callsign <> "" AndAlso Not (Asc(firstChar) >= 33 And Asc(firstChar) <= 126)
 
         If callsign = "" Then
             Exit Function
@@ -145,24 +142,24 @@ ErrorHandler:
     '' Convert call sign to Px call
     ''=========================================================
     Public Function GetPx(ByVal callsign As String) As String
-        Dim temp1 As String
-        Dim temp2 As String
+        Dim beforeSlash As String
+        Dim afterSlash As String
 
         ' Only the first "/" is used. The shorter side is taken as the prefix, so F/DL1ABC gives
         ' F.
         If InStr(callsign, "/") > 0 Then
-            temp1 = Left(callsign, InStr(callsign, "/") - 1)
-            temp2 = Right(callsign, Len(callsign) - InStr(callsign, "/"))
+            beforeSlash = Left(callsign, InStr(callsign, "/") - 1)
+            afterSlash = Right(callsign, Len(callsign) - InStr(callsign, "/"))
             ' A suffix such as P or 7 becomes 26 letters, so the home call wins. DL1ABC/P gives
             ' DL1ABC.
-            temp2 = ChkMobile(temp2)    ' translate mobile
+            afterSlash = ChkMobile(afterSlash)    ' translate mobile
 
-            If Len(temp1) > Len(temp2) Then
-                Return temp2
-            ElseIf Len(temp1) < Len(temp2) Then
-                Return temp1
+            If Len(beforeSlash) > Len(afterSlash) Then
+                Return afterSlash
+            ElseIf Len(beforeSlash) < Len(afterSlash) Then
+                Return beforeSlash
             Else                    ' if length of two parts is equal give the second part
-                Return temp2
+                Return afterSlash
             End If
         Else
             Return callsign

@@ -68,19 +68,19 @@ Module Misc
     ''' tag1 through the end of the next tag2.
     ''' </summary>
     Private Function RemoveTags(ByVal bulk As String, ByVal tag1 As String, ByVal tag2 As String) As String
-        Dim bulk2 As String
-        bulk2 = LCase(bulk)
+        Dim lowerBulk As String
+        lowerBulk = LCase(bulk)
         Do
-            If InStr(bulk2, tag1) Then
-                If InStr(InStr(bulk2, tag1), bulk2, tag2) Then
-                    bulk = Left(bulk, (InStr(bulk2, tag1) - 1)) + Right(bulk, Len(bulk2) - InStr(InStr(bulk2, tag1), bulk2, tag2) - Len(tag2) + 1)
-                    bulk2 = LCase(bulk) 'converted to lower case
+            If InStr(lowerBulk, tag1) Then
+                If InStr(InStr(lowerBulk, tag1), lowerBulk, tag2) Then
+                    bulk = Left(bulk, (InStr(lowerBulk, tag1) - 1)) + Right(bulk, Len(lowerBulk) - InStr(InStr(lowerBulk, tag1), lowerBulk, tag2) - Len(tag2) + 1)
+                    lowerBulk = LCase(bulk) 'converted to lower case
                 Else
                     ' tag1 is left without a tag2 after it, so nothing more can be cut.
                     Exit Do
                 End If
             End If
-        Loop Until InStr(bulk2, tag1) = 0
+        Loop Until InStr(lowerBulk, tag1) = 0
         RemoveTags = bulk
     End Function
 
@@ -90,9 +90,9 @@ Module Misc
     ''' </summary>
     Function CutTab(ByRef Inp As String) As String
 
-        If InStr(Inp, Chr(9)) > 0 Then
-            CutTab = Trim(Left(Inp, (InStr(Inp, Chr(9)) - 1)))
-            Inp = Right(Inp, Len(Inp) - InStr(Inp, Chr(9)))
+        If InStr(Inp, vbTab) > 0 Then
+            CutTab = Trim(Left(Inp, (InStr(Inp, vbTab) - 1)))
+            Inp = Right(Inp, Len(Inp) - InStr(Inp, vbTab))
         Else
             CutTab = Trim(Inp)
             Inp = ""
@@ -144,22 +144,22 @@ Module Misc
                               ByRef countryorder As Integer, _
                               ByVal ParamArray fieldlen() As Integer) As Integer
         Dim i As Integer = 0
-        Dim cutstr, lenstr As String
+        Dim letter, widthText As String
         If InStr(configstr, "%") > 0 Then
             configstr = Trim(configstr)
             Do
                 If Left(configstr, 1) = "%" Then
-                    cutstr = Mid(configstr, 2, 1)
-                    If cutstr = "r" Then reporder = i
-                    If cutstr = "s" Then dxorder = i
-                    If cutstr = "f" Then freqorder = i
-                    If cutstr = "t" Then timeorder = i
-                    If cutstr = "d" Then dateorder = i
-                    If cutstr = "m" Then memoorder = i
-                    If cutstr = "e" Then countryorder = i
+                    letter = Mid(configstr, 2, 1)
+                    If letter = "r" Then reporder = i
+                    If letter = "s" Then dxorder = i
+                    If letter = "f" Then freqorder = i
+                    If letter = "t" Then timeorder = i
+                    If letter = "d" Then dateorder = i
+                    If letter = "m" Then memoorder = i
+                    If letter = "e" Then countryorder = i
                     If InStr(2, configstr, "%") > 0 Then
-                        lenstr = Mid(configstr, 3, InStr(2, configstr, "%") - 3)
-                        fieldlen(i) = Val(lenstr)
+                        widthText = Mid(configstr, 3, InStr(2, configstr, "%") - 3)
+                        fieldlen(i) = Val(widthText)
                         configstr = Right(configstr, Len(configstr) - InStr(2, configstr, "%") + 1)
                     Else
                         fieldlen(i) = 99
@@ -178,22 +178,22 @@ Module Misc
     End Function
 
     ''' <summary>
-    ''' Counts matches in lower-cased text, so inp2 must be lower case. Each hit drops text only
+    ''' Counts matches in lower-cased text, so word must be lower case. Each hit drops text only
     ''' through its first character, so overlapping matches count: "aa" is found twice in "aaa".
     ''' </summary>
-    Function WordCount(ByVal bulk As String, ByVal inp2 As String) As Long
+    Function WordCount(ByVal bulk As String, ByVal word As String) As Long
 
-        Dim bulk2 As String
-        bulk2 = LCase(bulk)
+        Dim lowerBulk As String
+        lowerBulk = LCase(bulk)
         WordCount = 0
-        If InStr(bulk2, inp2) = 0 Then Exit Function
+        If InStr(lowerBulk, word) = 0 Then Exit Function
 
         Do
-            If InStr(bulk2, inp2) > 0 Then
+            If InStr(lowerBulk, word) > 0 Then
                 WordCount = WordCount + 1
-                bulk2 = Right(bulk2, Len(bulk2) - InStr(bulk2, inp2))
+                lowerBulk = Right(lowerBulk, Len(lowerBulk) - InStr(lowerBulk, word))
             End If
-        Loop Until InStr(bulk2, inp2) = 0 Or Len(bulk2) = 0
+        Loop Until InStr(lowerBulk, word) = 0 Or Len(lowerBulk) = 0
     End Function
 
     Function SpeechSpot(ByVal SpeechFormat As String, _
@@ -202,7 +202,7 @@ Module Misc
                         ByRef countryorder As Integer, _
                         ByVal ParamArray spotinfo() As String) As Integer
         Dim SpeechObj As Object = CreateObject("sapi.spvoice")
-        Dim temp4 As String
+        Dim letter As String
         SpeechFormat = Trim(SpeechFormat)
         If ChkFreq(spotinfo(freqorder)) Then
             ' Each letter r, s, f, m, d, t or e in SpeechFormat speaks its field, in that order.
@@ -210,20 +210,20 @@ Module Misc
             ' field passes ChkFreq.
             Do While Len(SpeechFormat) > 0
                 If Left(SpeechFormat, 1) <> "%" Then
-                    temp4 = Left(SpeechFormat, 1)
-                    If temp4 = "r" Then
+                    letter = Left(SpeechFormat, 1)
+                    If letter = "r" Then
                         SpeechObj.Speak(FormCallsign(spotinfo(reporder)))
-                    ElseIf temp4 = "s" Then
+                    ElseIf letter = "s" Then
                         SpeechObj.Speak(FormCallsign(spotinfo(dxorder)))
-                    ElseIf temp4 = "f" Then
+                    ElseIf letter = "f" Then
                         SpeechObj.Speak(FormFreq(spotinfo(freqorder)))
-                    ElseIf temp4 = "m" Then
+                    ElseIf letter = "m" Then
                         SpeechObj.Speak(spotinfo(memoorder))
-                    ElseIf temp4 = "d" Then
+                    ElseIf letter = "d" Then
                         SpeechObj.Speak(spotinfo(dateorder))
-                    ElseIf temp4 = "t" Then
+                    ElseIf letter = "t" Then
                         SpeechObj.Speak(spotinfo(timeorder))
-                    ElseIf temp4 = "e" Then
+                    ElseIf letter = "e" Then
                         SpeechObj.Speak(spotinfo(countryorder))
                     End If
                 End If
@@ -261,14 +261,14 @@ Module Misc
     End Function
 
     Function ChkFreq(ByVal freq As String) As Boolean
-        Dim temp4 As String
+        Dim character As String
         If Len(freq) = 0 Then Return False
         ChkFreq = True
         Do
-            temp4 = Left(freq, 1)
+            character = Left(freq, 1)
             freq = Right(freq, Len(freq) - 1)
             ' Accepts only characters from "." to "9" in character order.
-            If (temp4 < ".") Or (temp4 > "9") Then
+            If (character < ".") Or (character > "9") Then
                 ChkFreq = False
                 freq = ""
             End If
@@ -284,26 +284,26 @@ Module Misc
     ''' read.
     ''' </summary>
     Function ReadBand(ByRef BandPath As String, ByRef Band(,) As Single) As Integer
-        Dim temp1 As String
+        Dim bandText As String
         Dim cntBand As Integer
-        Dim writer As System.IO.StreamReader
-        writer = New System.IO.StreamReader(BandPath)
-        temp1 = writer.ReadToEnd
-        writer.Close()
+        Dim reader As System.IO.StreamReader
+        reader = New System.IO.StreamReader(BandPath)
+        bandText = reader.ReadToEnd
+        reader.Close()
         cntBand = 0
-        Dim temp4 As String
+        Dim line As String
         Do
-            If InStr(temp1, vbCrLf) > 0 Then
-                temp4 = Trim(Left(temp1, InStr(temp1, vbCrLf) - 1))
-                If temp4 <> "" Then
-                    Band(0, cntBand) = Val(CutTab(temp4))
-                    Band(1, cntBand) = Val(CutTab(temp4))
-                    Band(2, cntBand) = Val(Trim(temp4))
+            If InStr(bandText, vbCrLf) > 0 Then
+                line = Trim(Left(bandText, InStr(bandText, vbCrLf) - 1))
+                If line <> "" Then
+                    Band(0, cntBand) = Val(CutTab(line))
+                    Band(1, cntBand) = Val(CutTab(line))
+                    Band(2, cntBand) = Val(Trim(line))
                     cntBand = cntBand + 1
                 End If
-                temp1 = Trim(Right(temp1, Len(temp1) - InStr(temp1, vbCrLf) - 1))
+                bandText = Trim(Right(bandText, Len(bandText) - InStr(bandText, vbCrLf) - 1))
             End If
-        Loop Until InStr(temp1, vbCrLf) = 0
+        Loop Until InStr(bandText, vbCrLf) = 0
         cntBand = cntBand - 1
         Return cntBand
     End Function
@@ -313,39 +313,39 @@ Module Misc
     ''' read.
     ''' </summary>
     Function ReadFilter(ByRef Filterpath As String, ByRef Filter() As String) As Integer
-        Dim temp1 As String
+        Dim filterText As String
         Dim cntFilter As Integer
-        Dim writer As System.IO.StreamReader
-        writer = New System.IO.StreamReader(Filterpath)
-        temp1 = writer.ReadToEnd
-        writer.Close()
+        Dim reader As System.IO.StreamReader
+        reader = New System.IO.StreamReader(Filterpath)
+        filterText = reader.ReadToEnd
+        reader.Close()
         ' One slot for each CR plus spares, so every line that ends in CRLF fits.
-        ReDim Filter(WordCount(temp1, vbCr) + 1)
+        ReDim Filter(WordCount(filterText, vbCr) + 1)
 
         cntFilter = 0
         Do
-            If InStr(temp1, vbCrLf) > 0 Then
-                Filter(cntFilter) = Trim(Left(temp1, InStr(temp1, vbCrLf) - 1))
-                temp1 = Trim(Right(temp1, Len(temp1) - InStr(temp1, vbCrLf) - 1))
+            If InStr(filterText, vbCrLf) > 0 Then
+                Filter(cntFilter) = Trim(Left(filterText, InStr(filterText, vbCrLf) - 1))
+                filterText = Trim(Right(filterText, Len(filterText) - InStr(filterText, vbCrLf) - 1))
                 cntFilter = cntFilter + 1
             End If
-        Loop Until InStr(temp1, vbCrLf) = 0
+        Loop Until InStr(filterText, vbCrLf) = 0
         Return cntFilter
     End Function
 
     Function WriteFilter(ByRef Filterpath As String, ByRef Filter() As String, ByVal cntFilter As Integer) As Integer
-        Dim temp1 As String = ""
+        Dim filterText As String = ""
         Dim writer As System.IO.StreamWriter
         ' cntFilter is taken as the last index to write, not as a count.
         For i = 0 To cntFilter
             If Trim(Filter(i)) <> "" Then
-                temp1 = temp1 + Filter(i) + vbCrLf
+                filterText = filterText + Filter(i) + vbCrLf
             End If
         Next
         writer = My.Computer.FileSystem.OpenTextFileWriter(Filterpath, False)
         ' One more CRLF ends the file with an empty line. ReadFilter reads that
         ' back as an empty entry, and the blank check above drops it on the next save.
-        writer.Write(temp1 & vbCrLf)
+        writer.Write(filterText & vbCrLf)
         writer.Close()
         Return Nothing
     End Function
@@ -358,11 +358,11 @@ Module Misc
     Function GetMHz(ByVal freq As String, ByVal band(,) As Single, _
                     ByVal cntband As Integer) As String
         Dim i As Integer
-        Dim tempfreq As Single
+        Dim frequency As Single
         GetMHz = "0"
-        tempfreq = Val(Trim(freq))
+        frequency = Val(Trim(freq))
         Do
-            If band(1, i) < tempfreq And tempfreq < band(2, i) Then
+            If band(1, i) < frequency And frequency < band(2, i) Then
                 GetMHz = Str(band(0, i))
             End If
             i = i + 1
@@ -377,8 +377,8 @@ Module Misc
         buffer = Trim(Right(buffer, Len(buffer) - InStr(buffer, vbCrLf) - 1))
     End Function
 
-    Public Function LeftOne(ByVal temp As String) As String
-        LeftOne = Left(temp, 1)
+    Public Function LeftOne(ByVal text As String) As String
+        LeftOne = Left(text, 1)
     End Function
 
 End Module
