@@ -8,7 +8,7 @@ Public Class frmBrowser
     Public tagSpotstart, tagSpotend As String
     Public SpotConfig, SpeechConfig, MailConfig, ScreenConfig As String
     Public strClusterName As String
-    Public RefleshRate As Integer
+    Public RefreshRate As Integer
     Public RepOrder, DXOrder, FreqOrder, MemoOrder, DateOrder, TimeOrder As Integer
     Public CountryOrder, NoField As Integer
     Public FieldLen() As Integer
@@ -36,18 +36,16 @@ Public Class frmBrowser
     ''' <summary>
     ''' Settings must be read first: the timer interval, the active cluster's URL and tags, and the
     ''' spot layout all come from the ini file. A Windows Forms timer also rejects an interval of
-    ''' zero or less, so RefleshRate must be positive.
+    ''' zero or less, so RefreshRate must be positive.
     ''' </summary>
     Public Sub New()
 
         ' この呼び出しは、Windows フォーム デザイナで必要です。
         InitializeComponent()
-        Dim i As Integer
         ' この呼び出しの後で初期化コードを追加します。
-        i = ReadIni(inipath)
         ' Without its settings the program cannot run, so it ends after ReadIni's message.
-        If i <> 0 Then End
-        Timer.Interval = RefleshRate
+        If ReadIni(inipath) <> 0 Then End
+        Timer.Interval = RefreshRate
         Timer.Enabled = True
         DXwatchdog.CTY.ReadCTYdat(CTYpath, CTY)
         cntBand = Misc.ReadBand(BandPath, Band)
@@ -60,8 +58,8 @@ Public Class frmBrowser
         NoField = Misc.WordCount(SpotConfig, "%")
         ' FieldLen is indexed 0 to NoField, so it holds one more entry than the count of "%" in
         ' SpotConfig. AnalyzeSpots reads every entry.
-        ReDim FieldLen(Misc.WordCount(SpotConfig, "%"))
-        i = Misc.AnalyzeSpotOrder(SpotConfig, RepOrder, DXOrder, FreqOrder, MemoOrder, DateOrder, TimeOrder, CountryOrder, FieldLen)
+        ReDim FieldLen(NoField)
+        Misc.AnalyzeSpotOrder(SpotConfig, RepOrder, DXOrder, FreqOrder, MemoOrder, DateOrder, TimeOrder, CountryOrder, FieldLen)
         ReDim SpotBuffer(CntSpotBuffer)
         ReDim OldSpotBuffer(CntOldSpotBuffer)
         ' Only the first load starts here. Later loads come from Timer_Tick or the Refresh menu,
@@ -78,8 +76,7 @@ Public Class frmBrowser
         ' Any error during parsing or alerting is ignored, so one bad page does not stop the next
         ' timer load.
         On Error Resume Next
-        Dim intReturn As Integer
-        intReturn = AnalyzeSpots(WebBrowser1.Document.Body.OuterHtml)
+        AnalyzeSpots(WebBrowser1.Document.Body.OuterHtml)
     End Sub
 
     ''' <summary>
@@ -87,9 +84,8 @@ Public Class frmBrowser
     ''' new spots, and those are sliced into fixed-width fields.
     ''' </summary>
     Public Function AnalyzeSpots(ByVal body) As Integer
-        Dim tmpbuffer As String
-        Dim tmpOldBuffer() As String
-        Dim tmpspot() As String
+        Dim restOfLine As String
+        Dim spot() As String
         Dim flgOldspot As Boolean
         Dim i, j As Integer
 
@@ -111,18 +107,18 @@ Public Class frmBrowser
             Next i
             If flgOldspot = True Then
                 '  新しいスポット
-                tmpbuffer = SpotBuffer(CntSpotBuffer)
+                restOfLine = SpotBuffer(CntSpotBuffer)
                 ' Each field takes FieldLen(j) characters from the front of the line. With
                 ' FieldLen = {5, 5} and the line "ABCDE12345XY", the fields are "ABCDE" and
                 ' "12345", and "XY" is left. A short line puts its remainder in the current field
                 ' and leaves the later fields empty.
                 For j = 0 To NoField
-                    If Len(tmpbuffer) >= FieldLen(j) Then
-                        SpotInfo(CntValidSpot, j) = Trim(Mid(tmpbuffer, 1, FieldLen(j)))
-                        tmpbuffer = Mid(tmpbuffer, FieldLen(j) + 1, Len(tmpbuffer) - FieldLen(j))
+                    If Len(restOfLine) >= FieldLen(j) Then
+                        SpotInfo(CntValidSpot, j) = Trim(Mid(restOfLine, 1, FieldLen(j)))
+                        restOfLine = Mid(restOfLine, FieldLen(j) + 1, Len(restOfLine) - FieldLen(j))
                     Else
-                        SpotInfo(CntValidSpot, j) = Trim(tmpbuffer)
-                        tmpbuffer = ""
+                        SpotInfo(CntValidSpot, j) = Trim(restOfLine)
+                        restOfLine = ""
                     End If
                 Next j
                 CntValidSpot = CntValidSpot + 1
@@ -136,28 +132,28 @@ Public Class frmBrowser
             OldSpotBuffer(i) = SpotBuffer(i)
         Next i
         CntOldSpotBuffer = CntSpotBuffer
-        ReDim tmpspot(NoField)
+        ReDim spot(NoField)
         For i = 0 To CntValidSpot - 1
 
             For j = 0 To NoField
-                tmpspot(j) = SpotInfo(i, j)
+                spot(j) = SpotInfo(i, j)
             Next j
-            If Misc.ChkFreq(tmpspot(FreqOrder)) = True Then
-                InformSpot(tmpspot, flgSpeech, flgMail, flgScreen)
+            If Misc.ChkFreq(spot(FreqOrder)) = True Then
+                InformSpot(spot, flgSpeech, flgMail, flgScreen)
             End If
         Next i
         Return 0
     End Function
 
-    Private Function InformSpot(ByRef tmpspot() As String, ByRef flgspeech As Boolean, ByRef flgmail As Boolean, ByRef flgscreen As Boolean) As Integer
+    Private Function InformSpot(ByRef spot() As String, ByRef flgspeech As Boolean, ByRef flgmail As Boolean, ByRef flgscreen As Boolean) As Integer
         ' A spot is reported only if both the DX country/band filter and the reporter filter
         ' accept it.
-        If ChkDXFilter(DXwatchdog.CTY.GetCountry(tmpspot(DXOrder), CTY), Misc.GetMHz(tmpspot(FreqOrder), Band, cntBand)) And ChkRepFilter(DXwatchdog.CTY.GetCountry(tmpspot(RepOrder), CTY)) Then
+        If ChkDXFilter(DXwatchdog.CTY.GetCountry(spot(DXOrder), CTY), Misc.GetMHz(spot(FreqOrder), Band, cntBand)) And ChkRepFilter(DXwatchdog.CTY.GetCountry(spot(RepOrder), CTY)) Then
             If flgspeech = True Then
-                Misc.SpeechSpot(SpeechConfig, RepOrder, DXOrder, FreqOrder, MemoOrder, DateOrder, TimeOrder, CountryOrder, tmpspot)
+                Misc.SpeechSpot(SpeechConfig, RepOrder, DXOrder, FreqOrder, MemoOrder, DateOrder, TimeOrder, CountryOrder, spot)
             End If
             If flgscreen = True Then
-                frmDXlist.Reflesh(tmpspot(TimeOrder), tmpspot(FreqOrder), tmpspot(DXOrder), tmpspot(RepOrder))
+                frmDXlist.Reflesh(spot(TimeOrder), spot(FreqOrder), spot(DXOrder), spot(RepOrder))
             End If
         End If
         Return 0
@@ -171,7 +167,7 @@ Public Class frmBrowser
     Public Function ChkDXFilter(ByVal country As Integer, ByVal freq As String) As Boolean
 
 
-        Dim tmp As String
+        Dim entry As String
         Dim i As Integer
         Dim result As Boolean
 
@@ -180,21 +176,21 @@ Public Class frmBrowser
 
         If InStr(DXfilter(0), CTY(country, 1)) > 0 Then
             ' get country name   1>"
-            tmp = CTY(country, 1)
+            entry = CTY(country, 1)
             i = InStr(DXfilter(0), CTY(country, 1)) + 2
             Do
                 ' Characters up to "9" are collected, and the first character above "9" ends the
                 ' list.
                 If Mid(DXfilter(0), i, 1) <= "9" Then
-                    tmp = tmp & Mid(DXfilter(0), i, 1)
+                    entry = entry & Mid(DXfilter(0), i, 1)
                 End If
                 i = i + 1
             Loop Until i > Len(DXfilter(0)) Or Mid(DXfilter(0), i, 1) > "9"
-            tmp = Trim(tmp)
-            If Trim(CTY(country, 1)) = tmp Then
+            entry = Trim(entry)
+            If Trim(CTY(country, 1)) = entry Then
                 result = True
             Else
-                If InStr(tmp, freq) > 0 Then
+                If InStr(entry, freq) > 0 Then
                     result = True
                 End If
             End If
@@ -254,14 +250,14 @@ Public Class frmBrowser
     ''' </summary>
     Public Function ReadIni(ByVal IniPath As String) As Integer
         On Error GoTo ErrReadIni
-        Dim IniRead As IO.StreamReader
+        Dim reader As IO.StreamReader
         Dim Buff As String
         Dim i, j As Integer
-        Dim tmpstr As String
+        Dim line As String
 
-        IniRead = New System.IO.StreamReader(IniPath)
-        Buff = IniRead.ReadToEnd
-        IniRead.Close()
+        reader = New System.IO.StreamReader(IniPath)
+        Buff = reader.ReadToEnd
+        reader.Close()
         If InStr(Buff, vbCrLf) > 0 Then
             CTYpath = Trim(Misc.CutCrLf(Buff))
         Else
@@ -278,23 +274,23 @@ Public Class frmBrowser
             GoTo ErrReadIni
         End If
         If InStr(Buff, vbCrLf) > 0 Then
-            tmpstr = Misc.CutCrLf(Buff)
+            line = Misc.CutCrLf(Buff)
             ' Seconds become milliseconds for the timer, e.g. "60" gives 60000.
-            RefleshRate = Val(Trim(tmpstr)) * 1000
+            RefreshRate = Val(Trim(line)) * 1000
         Else
             GoTo ErrReadIni
         End If
         If InStr(Buff, vbCrLf) > 0 Then
-            tmpstr = Misc.CutCrLf(Buff)
+            line = Misc.CutCrLf(Buff)
             ' The flags are only ever set True here, never cleared. Each one is found by a
             ' case-insensitive substring search, so the separator between words does not matter.
-            If InStr(LCase(tmpstr), "speech") Then
+            If InStr(LCase(line), "speech") Then
                 flgSpeech = True
             End If
-            If InStr(LCase(tmpstr), "mail") Then
+            If InStr(LCase(line), "mail") Then
                 flgMail = True
             End If
-            If InStr(LCase(tmpstr), "screen") Then
+            If InStr(LCase(line), "screen") Then
                 flgScreen = True
             End If
         Else
@@ -319,14 +315,14 @@ Public Class frmBrowser
         If InStr(Buff, vbCrLf) > 0 Then
             i = 0
             Do
-                tmpstr = Misc.CutCrLf(Buff)
+                line = Misc.CutCrLf(Buff)
                 ' Cluster lines hold tab-separated fields: name, URL, spot start tag, spot end
                 ' tag, and spot layout. ClusterInfo has rows 0 to 10.
-                ClusterInfo(i, 1) = Misc.CutTab(tmpstr)
-                ClusterInfo(i, 2) = Misc.CutTab(tmpstr)
-                ClusterInfo(i, 3) = Misc.CutTab(tmpstr)
-                ClusterInfo(i, 4) = Misc.CutTab(tmpstr)
-                ClusterInfo(i, 5) = Misc.CutTab(tmpstr)
+                ClusterInfo(i, 1) = Misc.CutTab(line)
+                ClusterInfo(i, 2) = Misc.CutTab(line)
+                ClusterInfo(i, 3) = Misc.CutTab(line)
+                ClusterInfo(i, 4) = Misc.CutTab(line)
+                ClusterInfo(i, 5) = Misc.CutTab(line)
                 ' A leading "_" marks the cluster inactive. The "_" is removed from the name, and
                 ' the state is kept in column 0 as "I" or "A".
                 If Misc.LeftOne(ClusterInfo(i, 1)) = ChrInactive Then
@@ -368,29 +364,29 @@ ErrReadIni:
     End Function
 
     Public Function WriteIni(ByVal IniPath As String) As Integer
-        Dim tmpstr As String
-        Dim i, j As Integer
+        Dim iniText As String
+        Dim i As Integer
 
         On Error GoTo ErrWriteIni
-        tmpstr = Trim(CTYpath) & vbCrLf
-        tmpstr = tmpstr & Trim(DXfilterPath) & vbCrLf
-        tmpstr = tmpstr & Trim(RepFilterpath) & vbCrLf
+        iniText = Trim(CTYpath) & vbCrLf
+        iniText = iniText & Trim(DXfilterPath) & vbCrLf
+        iniText = iniText & Trim(RepFilterpath) & vbCrLf
         ' Milliseconds go back to seconds, e.g. 60000 is written as "60".
-        tmpstr = tmpstr & Trim(RefleshRate / 1000) & vbCrLf
+        iniText = iniText & Trim(RefreshRate / 1000) & vbCrLf
         If flgSpeech = True Then
-            tmpstr = tmpstr & "speech" & vbTab
+            iniText = iniText & "speech" & vbTab
         End If
         If flgMail = True Then
-            tmpstr = tmpstr & "mail" & vbTab
+            iniText = iniText & "mail" & vbTab
         End If
         If flgScreen = True Then
-            tmpstr = tmpstr & "screen" & vbTab
+            iniText = iniText & "screen" & vbTab
         End If
 
-        tmpstr = tmpstr & vbCrLf
-        tmpstr = tmpstr & Trim(SpeechConfig) & vbCrLf
-        tmpstr = tmpstr & Trim(ScreenConfig) & vbCrLf
-        tmpstr = tmpstr & Trim(MailConfig) & vbCrLf
+        iniText = iniText & vbCrLf
+        iniText = iniText & Trim(SpeechConfig) & vbCrLf
+        iniText = iniText & Trim(ScreenConfig) & vbCrLf
+        iniText = iniText & Trim(MailConfig) & vbCrLf
 
         i = 0
         Do
@@ -398,39 +394,34 @@ ErrReadIni:
                 If ClusterInfo(i, 0) = "I" Then
                     ' The "_" prefix is restored so that ReadIni marks this cluster inactive
                     ' again.
-                    tmpstr = tmpstr & ChrInactive
+                    iniText = iniText & ChrInactive
                 End If
-                tmpstr = tmpstr & ClusterInfo(i, 1) & vbTab & ClusterInfo(i, 2) & vbTab & ClusterInfo(i, 3) & vbTab & _
+                iniText = iniText & ClusterInfo(i, 1) & vbTab & ClusterInfo(i, 2) & vbTab & ClusterInfo(i, 3) & vbTab & _
                 ClusterInfo(i, 4) & vbTab & ClusterInfo(i, 5) & vbCrLf
             End If
             i = i + 1
         Loop While i <= UBound(ClusterInfo) AndAlso Not ClusterInfo(i, 0) = ""
-        j = 0
-        Dim w As StreamWriter
-        w = My.Computer.FileSystem.OpenTextFileWriter(IniPath, False)
-        w.Write(tmpstr)
-        w.Close()
+        Dim writer As StreamWriter
+        writer = My.Computer.FileSystem.OpenTextFileWriter(IniPath, False)
+        writer.Write(iniText)
+        writer.Close()
 
         ' Returning here keeps a successful write from falling into the error message.
-        Return j
+        Return 0
 
 ErrWriteIni:
         MsgBox("Error occured on writing ini file")
-        Return j
+        Return 0
 
     End Function
 
 
     Public Function WriteRepFilter() As Integer
-        Dim result As Integer
-        result = Misc.WriteFilter(RepFilterpath, RepFilter, CntRepFilter)
-        Return result
+        Return Misc.WriteFilter(RepFilterpath, RepFilter, CntRepFilter)
     End Function
 
     Public Function WriteDXFilter() As Integer
-        Dim result As Integer
-        result = Misc.WriteFilter(DXfilterPath, DXfilter, CntDXfilter)
-        Return result
+        Return Misc.WriteFilter(DXfilterPath, DXfilter, CntDXfilter)
     End Function
 
 

@@ -37,7 +37,7 @@ Partial Class frmConfigGeneral
         Me.txtRefreshRate = New System.Windows.Forms.TextBox()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
-        Me.txtScreenConrig = New System.Windows.Forms.TextBox()
+        Me.txtScreenConfig = New System.Windows.Forms.TextBox()
         Me.txtMailConfig = New System.Windows.Forms.TextBox()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
@@ -172,12 +172,12 @@ Partial Class frmConfigGeneral
         Me.Label7.TabIndex = 14
         Me.Label7.Text = "sec"
         '
-        'txtScreenConrig
+        'txtScreenConfig
         '
-        Me.txtScreenConrig.Location = New System.Drawing.Point(187, 234)
-        Me.txtScreenConrig.Name = "txtScreenConrig"
-        Me.txtScreenConrig.Size = New System.Drawing.Size(224, 20)
-        Me.txtScreenConrig.TabIndex = 18
+        Me.txtScreenConfig.Location = New System.Drawing.Point(187, 234)
+        Me.txtScreenConfig.Name = "txtScreenConfig"
+        Me.txtScreenConfig.Size = New System.Drawing.Size(224, 20)
+        Me.txtScreenConfig.TabIndex = 18
         '
         'txtMailConfig
         '
@@ -266,7 +266,7 @@ Partial Class frmConfigGeneral
         Me.Controls.Add(Me.Label9)
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.txtMailConfig)
-        Me.Controls.Add(Me.txtScreenConrig)
+        Me.Controls.Add(Me.txtScreenConfig)
         Me.Controls.Add(Me.Label7)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.txtRefreshRate)
@@ -303,7 +303,7 @@ Partial Class frmConfigGeneral
     Friend WithEvents txtRefreshRate As System.Windows.Forms.TextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents txtScreenConrig As System.Windows.Forms.TextBox
+    Friend WithEvents txtScreenConfig As System.Windows.Forms.TextBox
     Friend WithEvents txtMailConfig As System.Windows.Forms.TextBox
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label9 As System.Windows.Forms.Label

@@ -11,11 +11,11 @@ Public Class frmConfigGeneral
         txtDXFilterPath.Text = frmBrowser.DXfilterPath      'DX filter file path and name
         txtRepFilterPath.Text = frmBrowser.RepFilterpath    'Reporter filter file path and name
         txtMailConfig.Text = frmBrowser.MailConfig
-        txtScreenConrig.Text = frmBrowser.ScreenConfig
+        txtScreenConfig.Text = frmBrowser.ScreenConfig
         txtSpeechConfig.Text = frmBrowser.SpeechConfig
-        ' RefleshRate is held in milliseconds and shown in seconds, so 30000 appears as " 30" (Str
+        ' RefreshRate is held in milliseconds and shown in seconds, so 30000 appears as " 30" (Str
         ' puts a space before a positive number).
-        txtRefreshRate.Text = Str(frmBrowser.RefleshRate / 1000)
+        txtRefreshRate.Text = Str(frmBrowser.RefreshRate / 1000)
         If frmBrowser.flgSpeech = True Then
             chkSpeech.Checked = True
         End If
@@ -81,11 +81,11 @@ Public Class frmConfigGeneral
         frmBrowser.DXfilterPath = txtDXFilterPath.Text                  'DX filter file path and name
         frmBrowser.RepFilterpath = txtRepFilterPath.Text                'Reporter filter file path and name
         frmBrowser.MailConfig = txtMailConfig.Text
-        frmBrowser.ScreenConfig = txtScreenConrig.Text
+        frmBrowser.ScreenConfig = txtScreenConfig.Text
         frmBrowser.SpeechConfig = txtSpeechConfig.Text
         ' Val reads only the leading number, so "15" becomes 15000 ms and text with no number
         ' gives 0.
-        frmBrowser.RefleshRate = Val(txtRefreshRate.Text) * 1000        'Refresh rate (sec)
+        frmBrowser.RefreshRate = Val(txtRefreshRate.Text) * 1000        'Refresh rate (sec)
         frmBrowser.flgSpeech = chkSpeech.Checked
         frmBrowser.flgScreen = chkScreen.Checked
         frmBrowser.flgMail = chkMail.Checked
@@ -100,7 +100,7 @@ Public Class frmConfigGeneral
         ' With no cluster selected, every one stays inactive.
         If cboDXcluster.SelectedIndex >= 0 Then frmBrowser.ClusterInfo(cboDXcluster.SelectedIndex, 0) = "A"
 
-        cnt = frmBrowser.WriteIni("dxwatchdog.ini")
+        frmBrowser.WriteIni(frmBrowser.inipath)
 
         Me.Close()
 

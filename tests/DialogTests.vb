@@ -36,7 +36,7 @@ Public Class DialogTests
                               "Local cluster" & vbTab & "http://127.0.0.1:8000/spots.html" & vbTab & "<pre>" & vbTab & "</pre>" & vbTab & "%r10%f9%s12%m30%t", ""},
                              Lines("dxwatchdog.ini"))
                 Dim browser = Restart()
-                Assert.Equal(30000, browser.RefleshRate)
+                Assert.Equal(30000, browser.RefreshRate)
                 Assert.False(browser.flgSpeech)
                 Assert.True(browser.flgScreen)
                 Assert.Equal("%r%s", browser.SpeechConfig)

@@ -20,7 +20,7 @@ Public Class WatchTests
     <Fact>
     Public Sub FirstLoadSpeaksTheSpotsThatPassBothFilters()
         Dim spoken As New StringWriter
-        Dim console0 As TextWriter = Console.Out
+        Dim consoleOut As TextWriter = Console.Out
         Console.SetOut(spoken)
         Try
             RunInFolder(
@@ -32,7 +32,7 @@ Public Class WatchTests
             Misc.SpeechSpot("", 0, 1, 2, 3, 4, 5, 6, "W1AW", "", "14025.0", "", "", "", "")
             Misc.SpeechSpot("%s%f", 0, 1, 2, 3, 4, 5, 6, "W1AW", "", "14025.0", "", "", "", "")
         Finally
-            Console.SetOut(console0)
+            Console.SetOut(consoleOut)
         End Try
         Assert.Equal({"Speak: J A 1 X Y Zed ", "Speak: 14 0 2 5 .0", "Speak: D L 2 X Y Zed ", "Speak: 14 0 2 5 .0",
                       "Speak: D L 1 X Y Zed ", "Speak: 21 0 2 5 .0", "Speak: V K 2 X Y Zed ", "Speak: 28 5 0 0 .0",
