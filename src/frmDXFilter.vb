@@ -57,7 +57,7 @@ Public Class frmDXFilter
         ReDim chkNA(frmBrowser.cntBand + 1)
         ReDim chkSA(frmBrowser.cntBand + 1)
 
-        Dim index As Integer, iPtr As Integer, xxx As String
+        Dim index As Integer, iPtr As Integer, bands As String
         SuspendLayout()
         For index = 0 To chkAF.Length - 1
 
@@ -109,19 +109,19 @@ Public Class frmDXFilter
         ' row of check boxes. Changing that order moves ticks to the wrong row.
         For index = 0 To 5
             If InStr(frmBrowser.DXfilter(0), frmBrowser.Continent(index)) > 0 Then
-                xxx = ""
+                bands = ""
                 ' InStr is 1-based, so adding 2 skips the two-letter continent code and starts on
                 ' the character after it.
                 iPtr = InStr(frmBrowser.DXfilter(0), frmBrowser.Continent(index)) + 2
                 Do
                     ' Band numbers and spaces sort up to "9", so they are collected. Letters of
                     ' the next continent code sort above "9" and end the scan.
-                    If Mid(frmBrowser.DXfilter(0), iPtr, 1) <= "9" Then xxx = xxx & Mid(frmBrowser.DXfilter(0), iPtr, 1)
+                    If Mid(frmBrowser.DXfilter(0), iPtr, 1) <= "9" Then bands = bands & Mid(frmBrowser.DXfilter(0), iPtr, 1)
                     iPtr = iPtr + 1
                 Loop Until iPtr > Len(frmBrowser.DXfilter(0)) Or Mid(frmBrowser.DXfilter(0), iPtr, 1) > "9"
                 ' A continent code with no bands after it means every band, which is shown by
                 ' ticking the "All" column.
-                If Trim(xxx) = "" Then 'all bands are selected
+                If Trim(bands) = "" Then 'all bands are selected
                     If index = 0 Then chkAF(0).Checked = True
                     If index = 1 Then chkAS(0).Checked = True
                     If index = 2 Then chkEU(0).Checked = True
@@ -131,9 +131,9 @@ Public Class frmDXFilter
                 Else
                     ' Padding both ends lets each band match as a whole token. For example, " 20 "
                     ' is not found inside " 120 ".
-                    xxx = " " & xxx & " "
+                    bands = " " & bands & " "
                     For iPtr = 0 To frmBrowser.cntBand
-                        If InStr(xxx, " " & Trim(Str(frmBrowser.Band(0, iPtr))) & " ") > 0 Then
+                        If InStr(bands, " " & Trim(Str(frmBrowser.Band(0, iPtr))) & " ") > 0 Then
                             ' Band(0, iPtr) is shown in column iPtr + 1, because column 0 is
                             ' "All".
                             If index = 0 Then chkAF(iPtr + 1).Checked = True
@@ -159,60 +159,60 @@ Public Class frmDXFilter
     End Sub
 
     Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs) Handles btnSave.Click
-        Dim index As Integer, xxx As String = ""
-        Dim yyy As String = ""
+        Dim index As Integer, filter As String = ""
+        Dim entry As String = ""
 
         ' Each continent is written as its code followed by its ticked bands, each wrapped in
         ' spaces, for example " AF  14  21 ".
         For index = 1 To frmBrowser.cntBand + 1
-            If chkAF(index).Checked = True Then yyy = yyy & " " & Str(frmBrowser.Band(0, index - 1)) & " "
+            If chkAF(index).Checked = True Then entry = entry & " " & Str(frmBrowser.Band(0, index - 1)) & " "
         Next
         ' A continent with nothing ticked is left out of the filter entirely.
-        If yyy <> "" Then yyy = " AF " & yyy
+        If entry <> "" Then entry = " AF " & entry
         ' "All" is written as a bare code only when no single band is ticked. A ticked band
         ' overrides it.
-        If chkAF(0).Checked = True And yyy = "" Then yyy = " AF "
-        xxx = xxx & yyy : yyy = ""
+        If chkAF(0).Checked = True And entry = "" Then entry = " AF "
+        filter = filter & entry : entry = ""
 
 
         For index = 1 To frmBrowser.cntBand + 1
-            If chkEU(index).Checked = True Then yyy = yyy & " " & Str(frmBrowser.Band(0, index - 1)) & " "
+            If chkEU(index).Checked = True Then entry = entry & " " & Str(frmBrowser.Band(0, index - 1)) & " "
         Next
-        If yyy <> "" Then yyy = " EU " & yyy
-        If chkEU(0).Checked = True And yyy = "" Then yyy = " EU "
-        xxx = xxx & yyy : yyy = ""
+        If entry <> "" Then entry = " EU " & entry
+        If chkEU(0).Checked = True And entry = "" Then entry = " EU "
+        filter = filter & entry : entry = ""
 
         For index = 1 To frmBrowser.cntBand + 1
-            If chkAS(index).Checked = True Then yyy = yyy & " " & Str(frmBrowser.Band(0, index - 1)) & " "
+            If chkAS(index).Checked = True Then entry = entry & " " & Str(frmBrowser.Band(0, index - 1)) & " "
         Next
-        If yyy <> "" Then yyy = " AS " & yyy
-        If chkAS(0).Checked = True And yyy = "" Then yyy = " AS "
-        xxx = xxx & yyy : yyy = ""
+        If entry <> "" Then entry = " AS " & entry
+        If chkAS(0).Checked = True And entry = "" Then entry = " AS "
+        filter = filter & entry : entry = ""
 
         For index = 1 To frmBrowser.cntBand + 1
-            If chkNA(index).Checked = True Then yyy = yyy & " " & Str(frmBrowser.Band(0, index - 1)) & " "
+            If chkNA(index).Checked = True Then entry = entry & " " & Str(frmBrowser.Band(0, index - 1)) & " "
         Next
-        If yyy <> "" Then yyy = " NA " & yyy
-        If chkNA(0).Checked = True And yyy = "" Then yyy = " NA "
-        xxx = xxx & yyy : yyy = ""
+        If entry <> "" Then entry = " NA " & entry
+        If chkNA(0).Checked = True And entry = "" Then entry = " NA "
+        filter = filter & entry : entry = ""
 
         For index = 1 To frmBrowser.cntBand + 1
-            If chkSA(index).Checked = True Then yyy = yyy & " " & Str(frmBrowser.Band(0, index - 1)) & " "
+            If chkSA(index).Checked = True Then entry = entry & " " & Str(frmBrowser.Band(0, index - 1)) & " "
         Next
-        If yyy <> "" Then yyy = " SA " & yyy
-        If chkSA(0).Checked = True And yyy = "" Then yyy = " SA "
-        xxx = xxx & yyy : yyy = ""
+        If entry <> "" Then entry = " SA " & entry
+        If chkSA(0).Checked = True And entry = "" Then entry = " SA "
+        filter = filter & entry : entry = ""
 
         For index = 1 To frmBrowser.cntBand + 1
-            If chkOC(index).Checked = True Then yyy = yyy & " " & Str(frmBrowser.Band(0, index - 1)) & " "
+            If chkOC(index).Checked = True Then entry = entry & " " & Str(frmBrowser.Band(0, index - 1)) & " "
         Next
-        If yyy <> "" Then yyy = " OC " & yyy
-        If chkOC(0).Checked = True And yyy = "" Then yyy = " OC "
-        xxx = xxx & yyy
+        If entry <> "" Then entry = " OC " & entry
+        If chkOC(0).Checked = True And entry = "" Then entry = " OC "
+        filter = filter & entry
 
         ' The whole of DXfilter(0) is replaced. WriteDXFilter is called without a pointer, so no
         ' saved filter is passed.
-        frmBrowser.DXfilter(0) = xxx
+        frmBrowser.DXfilter(0) = filter
         frmBrowser.WriteDXFilter()
         Close()
 

@@ -3,15 +3,15 @@ Public Class frmDXlist
     Sub Reflesh(ByVal time As String, ByVal freq As String, ByVal dx As String, ByVal country As String)
 
         freq = Trim(freq)
-        Dim len0 As Integer = 11 - Len(freq)
-        ' Runs len0 + 1 times, so "7025.0" (6 chars) gets 6 spaces and becomes 12 wide.
-        For i = 0 To len0
+        Dim padding As Integer = 11 - Len(freq)
+        ' Runs padding + 1 times, so "7025.0" (6 chars) gets 6 spaces and becomes 12 wide.
+        For i = 0 To padding
             freq = " " + freq
         Next
 
         dx = Trim(dx)
-        len0 = 14 - Len(dx)
-        For i = 0 To len0
+        padding = 14 - Len(dx)
+        For i = 0 To padding
             dx = dx + " "
         Next
 

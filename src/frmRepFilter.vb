@@ -22,7 +22,7 @@ Public Class frmRepFilter
 
     End Sub
 
-    Private Sub frmDXFilter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRepFilter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 
@@ -34,15 +34,15 @@ Public Class frmRepFilter
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' Codes are added in fixed order, each followed by a space, e.g. "AF EU ". If nothing is
         ' checked, the result is an empty string.
-        Dim str0 As String = ""
-        If chkAF.Checked = True Then str0 = str0 + "AF "
-        If chkAS.Checked = True Then str0 = str0 + "AS "
-        If chkEU.Checked = True Then str0 = str0 + "EU "
-        If chkOC.Checked = True Then str0 = str0 + "OC "
-        If chkNA.Checked = True Then str0 = str0 + "NA "
-        If chkSA.Checked = True Then str0 = str0 + "SA "
+        Dim continents As String = ""
+        If chkAF.Checked = True Then continents = continents + "AF "
+        If chkAS.Checked = True Then continents = continents + "AS "
+        If chkEU.Checked = True Then continents = continents + "EU "
+        If chkOC.Checked = True Then continents = continents + "OC "
+        If chkNA.Checked = True Then continents = continents + "NA "
+        If chkSA.Checked = True Then continents = continents + "SA "
         ' Assigned before WriteRepFilter is called, so the new selection is already in place.
-        frmBrowser.RepFilter(0) = str0
+        frmBrowser.RepFilter(0) = continents
         frmBrowser.WriteRepFilter()
         Me.Close()
     End Sub
