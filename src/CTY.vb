@@ -129,7 +129,7 @@ ErrorHandler:
                 Do
                     If InStr(cty(ctyptr, 3), "," & callsign & ",") > 0 Then GetCountry = ctyptr
                     ctyptr = ctyptr + 1
-                Loop Until ctyptr = 400 Or GetCountry > 0 Or Len(callsign) = 0
+                Loop Until ctyptr = 400 Or GetCountry > 0
                 callsign = Left(callsign, Len(callsign) - 1)
             Loop
         End If
